@@ -8,7 +8,8 @@ Public Class RalvibexVbForm
 
   ' Every RalvibexVbForm from its creation to its close, for the library calls that reach them all.
   Friend Shared ReadOnly m_lstOpenForms As New List(Of RalvibexVbForm)
-  Friend ReadOnly m_ttTexts As New ToolTip()
+  ' ShowAlways, since with no window manager (Xvfb) Mono never counts the window as active.
+  Friend ReadOnly m_ttTexts As New ToolTip() With {.ShowAlways = True}
 
   Public Sub New()
     m_lstOpenForms.Add(Me)
