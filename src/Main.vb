@@ -81,12 +81,12 @@ Public Class Main
       End If
     End If
 
-    Dim uta As New Date(DAT_DateTimeToI64(dt), DateTimeKind.Local)
+    Dim dtUtc As New Date(DAT_DateTimeToI64(dt), DateTimeKind.Local)
 
     ' A row the user is editing keeps its text. Indices 0 to 6 must match the labels set in
     ' LanguageHandler.
     If Not m_abTextInput(0) Then ltiTimeFormats.Value(0) = DAT_DateTimeToDisplayFormat(dt)
-    If Not m_abTextInput(1) Then ltiTimeFormats.Value(1) = DAT_DateTimeToDisplayFormat(uta)
+    If Not m_abTextInput(1) Then ltiTimeFormats.Value(1) = DAT_DateTimeToDisplayFormat(dtUtc)
     If Not m_abTextInput(2) Then ltiTimeFormats.Value(2) = DAT_DateTimeToIso8601(dt, 3)
     If Not m_abTextInput(3) Then ltiTimeFormats.Value(3) = DAT_DateTimeToCanonicFormat(dt)
     If Not m_abTextInput(4) Then ltiTimeFormats.Value(4) = CStr(DAT_DateTimeToI64(dt))
